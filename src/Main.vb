@@ -269,9 +269,13 @@ Public Class Main
 
                 Dim tb As DataTable = grdFiles.DataSource
                 tb.Rows.RemoveAt(grdFiles.CurrentRowIndex)
+                ' Mono's grid keeps a current row past the end when the last row goes, so it is
+                ' moved back by hand.
+                If grdFiles.CurrentRowIndex >= tb.Rows.Count Then grdFiles.CurrentRowIndex = tb.Rows.Count - 1
 
-                ' After RemoveAt the grid moves its current row. It is -1 once the table is empty.
-                If grdFiles.CurrentRowIndex >= 0 Then
+                ' After RemoveAt the grid moves its current row. Once the table is empty it is -1,
+                ' while Mono's grid keeps row 0, so the row count is what tells.
+                If tb.Rows.Count > 0 Then
                     ePB.LoadImage(grdFiles.Item(grdFiles.CurrentCell.RowNumber, 4))
                 Else
                     ePB.Image = Nothing

@@ -525,8 +525,9 @@ Public Class ePictureBox
 
             ' draw the image into the target area
             ' specifying whole source and target rectangle's automatically
-            ' causes scaling of the image to fill the target area
-            If m_effect = ePictureBoxEffects.None Then
+            ' causes scaling of the image to fill the target area. Until the first tick of a
+            ' transition has set step 0, the current image is drawn as it stands.
+            If m_effect = ePictureBoxEffects.None OrElse pCurrentStep < 0 Then
                 g.Clear(Me.BackColor)
                 g.DrawImage(m_OriginalImage, drawRectOriginal, 0, 0, m_OriginalImage.Width, m_OriginalImage.Height, GraphicsUnit.Pixel, m_OriginalImageAttribute)
             Else
@@ -732,17 +733,18 @@ Public Class ePictureBox
             If pCurrentStep <= pEffectSteps.GetUpperBound(0) Then
                 Me.Invalidate()
             Else
-                ' The tick after the last step ends the transition. The incoming image, its
-                ' attributes and its fitted rectangle replace the current ones, and the old image
-                ' and attributes are disposed. Setting m_effect to None makes Paint draw the new
-                ' image plainly from then on.
+                ' The tick after the last step ends the transition. The incoming image and its
+                ' fitted rectangle replace the current ones, and the old image and attributes are
+                ' disposed. The new image gets fresh attributes, free of the dissolve's partial
+                ' alpha, and the transition's own attributes stay for the next one. Setting
+                ' m_effect to None makes Paint draw the new image plainly from then on.
                 tmrTic.Enabled = False
                 If Not m_OriginalImage Is Nothing Then
                     m_OriginalImage.Dispose()
                 End If
                 m_OriginalImage = m_TransImage
                 m_OriginalImageAttribute.Dispose()
-                m_OriginalImageAttribute = m_TransImageAttribute
+                m_OriginalImageAttribute = New ImageAttributes
                 m_ScaledRectangle = m_transscaledrectangle
                 Me.AutoScrollMinSize = New Size(CInt(m_ScaledRectangle.Width), CInt(m_ScaledRectangle.Height))
                 m_effect = ePictureBoxEffects.None

@@ -33,17 +33,121 @@ Public Class MainTests
         Assert.True(m.IsDisposed)
     End Sub
 
-    <Fact> Public Sub AddShowsFirstImageAndAppends()
-        Dim m As Main = ShowMain()
-        Dim a As String = MakeImage("a.jpg", 200, 100, Color.Red)
-        Dim b As String = MakeImage("b.jpg", 100, 300, Color.Blue)
-        AnswerOpen(a, b)
+    ''' <summary>The rows of the file list.</summary>
+    Private Shared Function Files(ByVal m As Main) As DataTable
+        Return m.grdFiles.DataSource
+    End Function
+
+    ''' <summary>Adds the files through the toolbar's Add and its open dialog.</summary>
+    Private Shared Sub AddFiles(ByVal m As Main, ByVal ParamArray names() As String)
+        AnswerOpen(names)
         ClickButton(m, "OPEN")
-        Dim tb As DataTable = m.grdFiles.DataSource
-        Assert.Equal(2, tb.Rows.Count)
-        Assert.Equal("a.jpg", tb.Rows(0)("Name"))
-        Assert.Equal(a, tb.Rows(0)("FullName"))
-        Assert.Equal(200, m.ePB.Image.Width)
+    End Sub
+
+    Private Shared Function TagValue(ByVal m As Main, ByVal name As String) As String
+        For Each r As DataRow In CType(m.grdTags.DataSource, DataTable).Rows
+            If r("Tag Name") = name Then Return r("Tag Value")
+        Next
+        Return Nothing
+    End Function
+
+    <Fact> Public Sub AddListsFilesShowsTheFirstWithItsTagsAndAppends()
+        Dim m As Main = ShowMain()
+        Dim a As String = New ExifFile().Ascii(ExifFile.Main, 271, "Canon").Save("a.jpg")
+        Dim b As String = MakeImage("b.jpg", 100, 300, Color.Blue)
+        AddFiles(m, a, b)
+        Assert.Equal(2, Files(m).Rows.Count)
+        Assert.Equal(New Object() {"a.jpg", New IO.FileInfo(a).Length.ToString(), a}, New Object() {Files(m).Rows(0)("Name"), Files(m).Rows(0)("Size"), Files(m).Rows(0)("FullName")})
+        Assert.Equal(16, m.ePB.Image.Width)
+        Assert.Equal("Canon", TagValue(m, "Manufacturer of image input equipment"))
+
+        AddFiles(m, MakeImage("c.png", 40, 30, Color.Green))
+        Assert.Equal(New Object() {"a.jpg", "b.jpg", "c.png"}, Files(m).Rows.Cast(Of DataRow).Select(Function(r) r("Name")).ToArray())
+        m.Dispose()
+    End Sub
+
+    <Fact> Public Sub PickingARowShowsItsImageAndTags()
+        Dim m As Main = ShowMain()
+        AddFiles(m, New ExifFile().Ascii(ExifFile.Main, 271, "Canon").Save("a.jpg"), New ExifFile().Ascii(ExifFile.Main, 272, "EOS").Save("b.jpg"), MakeImage("c.png", 40, 30, Color.Green))
+        m.grdFiles.CurrentCell = New DataGridCell(2, 0)
+        Assert.Equal(40, m.ePB.Image.Width)
+        m.grdFiles.CurrentCell = New DataGridCell(1, 0)
+        Assert.Equal("EOS", TagValue(m, "Model of image input equipment"))
+        Assert.Null(TagValue(m, "Manufacturer of image input equipment"))
+        m.Dispose()
+    End Sub
+
+    <Fact> Public Sub MetaDataPanelMenuCheckAndButtonStayInStep()
+        Dim m As Main = ShowMain()
+        ClickButton(m, "METADATA")
+        Assert.False(m.PanCenterBottom.Visible)
+        Assert.False(m.mMetaData.Checked)
+        Assert.False(m.tbbMetaData.Pushed)
+        m.mMetaData.PerformClick()
+        Assert.True(m.PanCenterBottom.Visible)
+        Assert.True(m.mMetaData.Checked)
+        Assert.True(m.tbbMetaData.Pushed)
+        m.Dispose()
+    End Sub
+
+    ''' <summary>A left click on the image, released at this point of the view.</summary>
+    Private Shared Sub ClickImage(ByVal m As Main, ByVal x As Integer, ByVal y As Integer)
+        GetType(Control).GetMethod("OnMouseUp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(m.ePB, New Object() {New MouseEventArgs(MouseButtons.Left, 1, x, y, 0)})
+    End Sub
+
+    <Fact> Public Sub ZoomButtonsExcludeEachOtherAndClicksZoomAtThePoint()
+        Dim m As Main = ShowMain()
+        AddFiles(m, MakeImage("big.png", 801, 401, Color.Red))
+        ClickButton(m, "REALSIZE")
+        Assert.Equal(New Size(800, 400), m.ePB.AutoScrollMinSize)
+
+        ' Zoom In is pushed from the start: a click zooms in by half.
+        ClickImage(m, 10, 10)
+        Assert.Equal(New Size(1200, 600), m.ePB.AutoScrollMinSize)
+        ClickButton(m, "ZOOMOUT")
+        Assert.True(m.tbbZoomOut.Pushed)
+        Assert.False(m.tbbZoomIn.Pushed)
+        ClickImage(m, 10, 10)
+        Assert.Equal(New Size(800, 400), m.ePB.AutoScrollMinSize)
+        ClickButton(m, "ZOOMIN")
+        Assert.False(m.tbbZoomOut.Pushed)
+        Assert.True(m.tbbZoomIn.Pushed)
+        ' Releasing the pushed button leaves no zoom mode: a click changes nothing.
+        ClickButton(m, "ZOOMIN")
+        ClickImage(m, 10, 10)
+        Assert.Equal(New Size(800, 400), m.ePB.AutoScrollMinSize)
+
+        ClickButton(m, "FIT")
+        Dim fit As Single = Math.Min(m.ePB.Width / 801, m.ePB.Height / 401)
+        Assert.Equal(CInt(800 * fit), m.ePB.AutoScrollMinSize.Width)
+        m.miFullSize.PerformClick()
+        Assert.Equal(New Size(800, 400), m.ePB.AutoScrollMinSize)
+        m.miFitWindow.PerformClick()
+        Assert.Equal(CInt(800 * fit), m.ePB.AutoScrollMinSize.Width)
+        m.Dispose()
+    End Sub
+
+    <Fact> Public Sub RemoveTakesTheSelectedRowAndRemoveAllEmptiesTheList()
+        Dim m As Main = ShowMain()
+        AddFiles(m, MakeImage("a.png", 10, 10, Color.Red), MakeImage("b.png", 20, 10, Color.Red), MakeImage("c.png", 30, 10, Color.Red))
+        m.grdFiles.CurrentCell = New DataGridCell(1, 0)
+        ClickButton(m, "REMOVE")
+        Assert.Equal(New Object() {"a.png", "c.png"}, Files(m).Rows.Cast(Of DataRow).Select(Function(r) r("Name")).ToArray())
+        Assert.Equal(Files(m).Rows(m.grdFiles.CurrentRowIndex)("Name"), IO.Path.GetFileName(m.grdFiles(m.grdFiles.CurrentRowIndex, 4)))
+        Assert.Equal(m.grdFiles.CurrentRowIndex * 20 + 10, m.ePB.Image.Width)
+
+        m.MenuItem4.PerformClick()
+        m.MenuItem4.PerformClick()
+        Assert.Equal(0, Files(m).Rows.Count)
+        Assert.Null(m.ePB.Image)
+
+        AddFiles(m, MakeImage("a.png", 10, 10, Color.Red), MakeImage("b.png", 20, 10, Color.Red))
+        ClickButton(m, "REMOVEALL")
+        Assert.Equal(0, Files(m).Rows.Count)
+        Assert.Null(m.ePB.Image)
+        AddFiles(m, MakeImage("a.png", 10, 10, Color.Red))
+        m.MenuItem5.PerformClick()
+        Assert.Equal(0, Files(m).Rows.Count)
         m.Dispose()
     End Sub
 
