@@ -50,6 +50,8 @@ Public Class Main
 
             pColorMatrix = f.Mostra(Me, pColorMatrix, Me.ePB.Image)
             ePB.ImageAttributes.SetColorMatrix(pColorMatrix)
+            ' New attributes alone don't repaint the view.
+            ePB.Invalidate()
         ElseIf e.Button.Tag.Equals("SLIDESHOW") Then
 
             StartSlideShow()

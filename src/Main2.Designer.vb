@@ -453,7 +453,6 @@ Partial Class Main
         Me.tbbColorAdjusting.ImageIndex = 5
         Me.tbbColorAdjusting.Tag = "COLORADJUST"
         Me.tbbColorAdjusting.Text = "Image correction"
-        Me.tbbColorAdjusting.Visible = False
         '
         'tbbSlideShow
         '

@@ -99,6 +99,11 @@ Public Class frmColorAdjusting
         Me.Dispose()
     End Sub
 
+    Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
+        ' Closes without keeping the changes, so Mostra returns the caller's matrix.
+        Me.Dispose()
+    End Sub
+
     ''' <summary>
     ''' Typing here overwrites all three channel boxes. Each box can still be edited afterwards.
     ''' </summary>

@@ -11,10 +11,10 @@ Friend Module mColorAdjusting
 
     ''' <summary>
     ''' Offsets sit in the last row, which adds them to the channels after the other rows have
-    ''' been applied. The parameters are declared red, blue, green, but the row stores them in
-    ''' red, green, blue column order. Example: Translate(m, 0.1, 0, 0) adds 0.1 to red.
+    ''' been applied. The parameters come in red, green, blue order, as the row stores them.
+    ''' Example: Translate(m, 0.1, 0, 0) adds 0.1 to red.
     ''' </summary>
-    Public Function Translate(ByVal colorMatrixOrig As ColorMatrix, ByVal RedComponent As Double, ByVal BlueComponent As Double, ByVal GreenComponent As Double) As ColorMatrix
+    Public Function Translate(ByVal colorMatrixOrig As ColorMatrix, ByVal RedComponent As Double, ByVal GreenComponent As Double, ByVal BlueComponent As Double) As ColorMatrix
         Dim arrColorMatrixData As Single()() = {New Single() {1, 0, 0, 0, 0}, _
                                                 New Single() {0, 1, 0, 0, 0}, _
                                                 New Single() {0, 0, 1, 0, 0}, _
@@ -28,7 +28,7 @@ Friend Module mColorAdjusting
     ''' Diagonal factors per channel: 1 keeps a channel, 0.5 halves it and 0 removes it. Alpha
     ''' and the constant row stay at 1, so transparency is unchanged.
     ''' </summary>
-    Public Function Scale(ByVal colorMatrixOrig As ColorMatrix, ByVal RedComponent As Double, ByVal BlueComponent As Double, ByVal GreenComponent As Double) As ColorMatrix
+    Public Function Scale(ByVal colorMatrixOrig As ColorMatrix, ByVal RedComponent As Double, ByVal GreenComponent As Double, ByVal BlueComponent As Double) As ColorMatrix
         Dim arrColorMatrixData As Single()() = {New Single() {CSng(RedComponent), 0, 0, 0, 0}, _
                                                 New Single() {0, CSng(GreenComponent), 0, 0, 0}, _
                                                 New Single() {0, 0, CSng(BlueComponent), 0, 0}, _
