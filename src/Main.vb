@@ -403,6 +403,11 @@ Public Class Main
 
     End Sub
 
+    Private Sub pctEPromo_DataDownloaded() Handles pctEPromo.DataDownloaded
+        ' Raised on the download thread, so the banner is shown from the UI thread.
+        pctEPromo.BeginInvoke(New MethodInvoker(AddressOf pctEPromo.Show))
+    End Sub
+
     Private Sub pctEPromo_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles pctEPromo.Click
         Try
             Dim target As Uri = Nothing

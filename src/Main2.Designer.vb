@@ -547,6 +547,7 @@ Partial Class Main
         '
         'tmrPromo
         '
+        Me.tmrPromo.Enabled = True
         Me.tmrPromo.Interval = 10000
         '
         'Main
