@@ -10,7 +10,7 @@ Public Class BannerTests
         Assert.False(m.pctEPromo.Visible)
         Dim downloaded As Boolean
         AddHandler m.pctEPromo.DataDownloaded, Sub() downloaded = True
-        GetType(Timer).GetMethod("OnTick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(m.tmrPromo, New Object() {EventArgs.Empty})
+        Raise(m.tmrPromo, "OnTick", EventArgs.Empty)
         Assert.True(WaitFor(Function() m.pctEPromo.Visible))
         Assert.True(downloaded)
         Assert.Equal(New Size(120, 43), m.pctEPromo.Image.Size)

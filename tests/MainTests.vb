@@ -92,7 +92,7 @@ Public Class MainTests
 
     ''' <summary>A left click on the image, released at this point of the view.</summary>
     Private Shared Sub ClickImage(ByVal m As Main, ByVal x As Integer, ByVal y As Integer)
-        GetType(Control).GetMethod("OnMouseUp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(m.ePB, New Object() {New MouseEventArgs(MouseButtons.Left, 1, x, y, 0)})
+        Raise(m.ePB, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, x, y, 0))
     End Sub
 
     <Fact> Public Sub ZoomButtonsExcludeEachOtherAndClicksZoomAtThePoint()

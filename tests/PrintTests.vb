@@ -23,7 +23,7 @@ Public Class PrintTests
     End Function
 
     Private Shared Sub LoseFocus(ByVal c As Control)
-        GetType(Control).GetMethod("OnLostFocus", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, New Object() {EventArgs.Empty})
+        Raise(c, "OnLostFocus", EventArgs.Empty)
     End Sub
 
     <Fact> Public Sub ApplyPreviewsTheImageTiledRowByRowAndCancelPrintsNothing()

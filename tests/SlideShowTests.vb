@@ -13,10 +13,6 @@ Public Class SlideShowTests
         Return m
     End Function
 
-    Private Shared Sub ClickOn(ByVal c As Control)
-        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, New Object() {EventArgs.Empty})
-    End Sub
-
     <Fact> Public Sub ClicksAdvanceWithTheChosenTransitionAndTheLastClickCloses()
         Dim m As Main = MainWithImages()
         Dim shown As New List(Of Integer)
@@ -34,12 +30,12 @@ Public Class SlideShowTests
                                  Assert.Equal(Color.Navy, s.epb.BackColor)
                                  shown.Add(s.epb.Image.Width)
                                  For i As Integer = 1 To 2
-                                     ClickOn(s.epb)
+                                     Raise(s.epb, "OnClick", EventArgs.Empty)
                                      Dim before As Image = s.epb.Image
                                      Assert.True(WaitFor(Function() s.epb.Image IsNot before))
                                      shown.Add(s.epb.Image.Width)
                                  Next
-                                 ClickOn(s.epb)
+                                 Raise(s.epb, "OnClick", EventArgs.Empty)
                              End Sub)
         ClickButton(m, "SLIDESHOW")
         Assert.Equal(New Integer() {10, 20, 30}, shown.ToArray())
@@ -61,7 +57,7 @@ Public Class SlideShowTests
                                  shown.Add(s.epb.Image.Width)
                                  AddHandler s.epb.ImageTransactionCompleted, Sub() shown.Add(s.epb.Image.Width)
                                  Assert.True(WaitFor(Function() shown.Count >= 3))
-                                 GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(s, New Object() {New KeyPressEventArgs(Convert.ToChar(Keys.Escape))})
+                                 Raise(s, "OnKeyPress", New KeyPressEventArgs(Convert.ToChar(Keys.Escape)))
                              End Sub)
         ClickButton(m, "SLIDESHOW")
         ' It starts from the current row and wraps to the first after the last.

@@ -27,13 +27,21 @@ Friend Module Ui
     End Function
 
     ''' <summary>
+    ''' Calls the protected On... method through which Windows Forms passes a user's action (a
+    ''' click, a key, a lost focus, a timer's tick) to the component.
+    ''' </summary>
+    Sub Raise(ByVal target As Object, ByVal method As String, ByVal args As Object)
+        target.GetType().GetMethod(method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(target, New Object() {args})
+    End Sub
+
+    ''' <summary>
     ''' Clicks the toolbar button of the main window that has this Tag, through the toolbar's own
     ''' click path (it toggles a toggle button, then raises ButtonClick), as a mouse click does.
     ''' </summary>
     Sub ClickButton(ByVal m As Main, ByVal tag As String)
         For Each b As ToolBarButton In m.ToolBar1.Buttons
             If tag.Equals(b.Tag) Then
-                GetType(ToolBar).GetMethod("UIAPerformClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(m.ToolBar1, New Object() {b})
+                Raise(m.ToolBar1, "UIAPerformClick", b)
                 Pump(100)
                 Return
             End If
