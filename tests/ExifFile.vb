@@ -69,8 +69,7 @@ Friend Class ExifFile
         app1.Write(System.Text.Encoding.ASCII.GetBytes("Exif" & Chr(0) & Chr(0)), 0, 6)
         app1.Write(exifBytes, 0, exifBytes.Length)
         app1.Write(plain, 2, plain.Length - 2)
-        Dim file As String = Path.Combine(Path.GetTempPath(), "eview-tests", name)
-        Directory.CreateDirectory(Path.GetDirectoryName(file))
+        Dim file As String = TempFile(name)
         IO.File.WriteAllBytes(file, app1.ToArray())
         Return file
     End Function

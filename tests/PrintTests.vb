@@ -8,8 +8,7 @@ Public Class PrintTests
 
     ''' <summary>A 400 x 400 image in four quadrants: red, lime / blue, yellow.</summary>
     Private Shared Function Quadrants() As String
-        Dim file As String = IO.Path.Combine(IO.Path.GetTempPath(), "eview-tests", "quadrants.png")
-        IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(file))
+        Dim file As String = TempFile("quadrants.png")
         Using b As New Bitmap(400, 400)
             Using g As Graphics = Graphics.FromImage(b)
                 g.FillRectangle(Brushes.Red, 0, 0, 200, 200)

@@ -78,11 +78,16 @@ Friend Module Ui
         Return m
     End Function
 
-    ''' <summary>Writes a picture of the given size and colour to a new file in the temp folder.</summary>
-    Function MakeImage(ByVal name As String, ByVal w As Integer, ByVal h As Integer, ByVal col As Color) As String
+    ''' <summary>The path of a file of this name in the tests' own temp folder.</summary>
+    Function TempFile(ByVal name As String) As String
         Dim dir As String = Path.Combine(Path.GetTempPath(), "eview-tests")
         Directory.CreateDirectory(dir)
-        Dim file As String = Path.Combine(dir, name)
+        Return Path.Combine(dir, name)
+    End Function
+
+    ''' <summary>Writes a picture of the given size and colour to a new file in the temp folder.</summary>
+    Function MakeImage(ByVal name As String, ByVal w As Integer, ByVal h As Integer, ByVal col As Color) As String
+        Dim file As String = TempFile(name)
         Using b As New Bitmap(w, h)
             Using g As Graphics = Graphics.FromImage(b)
                 g.Clear(col)
