@@ -26,8 +26,7 @@ Public Class ColorAdjustingTests
 
     <Fact> Public Sub OkShowsTheAdjustedColoursAndCancelKeepsThem()
         Dim m As Main = ShowMain()
-        AnswerOpen(MakeImage("black.png", 300, 300, Color.Black))
-        ClickButton(m, "OPEN")
+        AddFiles(m, MakeImage("black.png", 300, 300, Color.Black))
         Assert.True(m.tbbColorAdjusting.Visible)
 
         Answer(Of frmColorAdjusting)(Sub(f)

@@ -38,12 +38,6 @@ Public Class MainTests
         Return m.grdFiles.DataSource
     End Function
 
-    ''' <summary>Adds the files through the toolbar's Add and its open dialog.</summary>
-    Private Shared Sub AddFiles(ByVal m As Main, ByVal ParamArray names() As String)
-        AnswerOpen(names)
-        ClickButton(m, "OPEN")
-    End Sub
-
     Private Shared Function TagValue(ByVal m As Main, ByVal name As String) As String
         For Each r As DataRow In CType(m.grdTags.DataSource, DataTable).Rows
             If r("Tag Name") = name Then Return r("Tag Value")

@@ -27,8 +27,7 @@ Public Class PrintTests
 
     <Fact> Public Sub ApplyPreviewsTheImageTiledRowByRowAndCancelPrintsNothing()
         Dim m As Main = ShowMain()
-        AnswerOpen(Quadrants())
-        ClickButton(m, "OPEN")
+        AddFiles(m, Quadrants())
         Dim totals As String = Nothing
         Dim printer As String = Nothing
         Answer(Of frmPrinterSettings)(Sub(f)

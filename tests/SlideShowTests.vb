@@ -8,8 +8,7 @@ Public Class SlideShowTests
 
     Private Shared Function MainWithImages() As Main
         Dim m As Main = ShowMain()
-        AnswerOpen(MakeImage("s1.png", 10, 10, Color.Red), MakeImage("s2.png", 20, 10, Color.Green), MakeImage("s3.png", 30, 10, Color.Blue))
-        ClickButton(m, "OPEN")
+        AddFiles(m, MakeImage("s1.png", 10, 10, Color.Red), MakeImage("s2.png", 20, 10, Color.Green), MakeImage("s3.png", 30, 10, Color.Blue))
         Return m
     End Function
 

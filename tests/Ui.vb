@@ -97,8 +97,11 @@ Friend Module Ui
         Return file
     End Function
 
-    ''' <summary>Answers the open dialog with these files, typed into its file name box.</summary>
-    Sub AnswerOpen(ByVal ParamArray files() As String)
+    ''' <summary>
+    ''' Adds the files through the toolbar's Add, answering its open dialog with them typed into
+    ''' the file name box.
+    ''' </summary>
+    Sub AddFiles(ByVal m As Main, ByVal ParamArray files() As String)
         Answer(Of Form)(Sub(f)
                             Dim box As ComboBox = Nothing
                             For Each c As Control In f.Controls
@@ -110,6 +113,7 @@ Friend Module Ui
                                 If TypeOf c Is Button AndAlso c.Text = "Open" Then DirectCast(c, Button).PerformClick()
                             Next
                         End Sub, "Open Images")
+        ClickButton(m, "OPEN")
     End Sub
 
 End Module
