@@ -127,12 +127,12 @@ Public Class SlideShowSettings
 
         ' pgrdFiles is only set by ShowSlideShowSettings. The grid, the loop flag, the delay,
         ' the colour and the rendering choices are all read from the form here, before it is
-        ' disposed.
+        ' closed.
         SlideShow.ShowSlides(pgrdFiles, chkLoop.Checked, SlideDelay, pctBackground.BackColor, effect, speed, GDI)
 
-        ' Disposing the form closes the modal dialog, which lets ShowDialog in
-        ' ShowSlideShowSettings return.
-        Me.Dispose()
+        ' Closing the modal dialog lets ShowDialog in ShowSlideShowSettings return, which then
+        ' disposes the form.
+        Me.Close()
     End Sub
     Dim pgrdFiles As System.Windows.Forms.DataGrid
     Public Sub ShowSlideShowSettings(ByVal dtg As System.Windows.Forms.DataGrid)
@@ -144,7 +144,7 @@ Public Class SlideShowSettings
     End Sub
 
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
-        Me.Dispose()
+        Me.Close()
     End Sub
 
     Private Sub btnBackColor_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnBackColor.Click

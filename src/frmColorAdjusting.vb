@@ -94,14 +94,14 @@ Public Class frmColorAdjusting
         Return mColorAdjusting.Clone(pOriginalColorMatrix)
     End Function
     Private Sub btnOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOk.Click
-        ' Disposing closes the dialog, which lets ShowDialog in Mostra return.
+        ' Closing the dialog lets ShowDialog in Mostra return.
         pOriginalColorMatrix = pColorMatrix
-        Me.Dispose()
+        Me.Close()
     End Sub
 
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
         ' Closes without keeping the changes, so Mostra returns the caller's matrix.
-        Me.Dispose()
+        Me.Close()
     End Sub
 
     ''' <summary>

@@ -198,8 +198,8 @@ Public Class frmPrinterSettings
 
 #Region "gdi settings"
     Private Sub btnCancel_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnCancel.Click
-        ' Disposing ends ShowDialog without touching mCV.
-        Me.Dispose()
+        ' Closing ends ShowDialog without touching mCV.
+        Me.Close()
 
     End Sub
 
@@ -451,7 +451,7 @@ Public Class frmPrinterSettings
 
             ' Must come after mCV is filled, since ShowDialogPrinterSettings returns it as soon as
             ' the dialog closes. A parse failure above skips this and keeps the dialog open.
-            Me.Dispose()
+            Me.Close()
 
         Catch ex As Exception
         End Try

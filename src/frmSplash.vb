@@ -13,9 +13,9 @@ Public Class frmSplash
     End Sub
 
     Private Sub tmrClose_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmrClose.Tick
-        ' Disposing closes the modal dialog, as the other dialogs do.
+        ' Closing ends the modal dialog and enables the main window again.
         tmrClose.Enabled = False
-        Me.Dispose()
+        Me.Close()
     End Sub
 
 End Class

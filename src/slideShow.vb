@@ -70,7 +70,7 @@ Partial Public Class SlideShow
             If pLoop = True Then
                 pCurrentImageIndex = 0
             Else
-                Dispose()
+                Close()
                 mbolTransazioneInCorso = False
                 Exit Sub
             End If
@@ -125,7 +125,7 @@ Partial Public Class SlideShow
     Private Sub SlideShow_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         Dim keyCode As Char = e.KeyChar
         If keyCode = Convert.ToChar(Keys.Escape) Then
-            Dispose()
+            Close()
         End If
     End Sub
 

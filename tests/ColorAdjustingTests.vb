@@ -37,16 +37,18 @@ Public Class ColorAdjustingTests
                                          f.btnOk.PerformClick()
                                      End Sub)
         ClickButton(m, "COLORADJUST")
+        Assert.True(m.Enabled)
         Assert.Equal(Color.Lime.ToArgb(), OnScreen(m).ToArgb())
 
         Dim stayedOpen As Boolean
         Answer(Of frmColorAdjusting)(Sub(f)
                                          Translate(f, "0", "0", "1")
                                          f.btnCancel.PerformClick()
-                                         stayedOpen = Not f.IsDisposed
+                                         stayedOpen = f.Visible
                                          f.Close()
                                      End Sub)
         ClickButton(m, "COLORADJUST")
+        Assert.True(m.Enabled)
         Assert.False(stayedOpen)
         Assert.Equal(Color.Lime.ToArgb(), OnScreen(m).ToArgb())
 

@@ -17,6 +17,7 @@ Public Class MainTests
                                  If sawSplash AndAlso Not splashOpen AndAlso m IsNot Nothing AndAlso Not sawMain Then
                                      ' The splash has closed by itself: the main window is usable.
                                      sawMain = True
+                                     Assert.True(m.Enabled)
                                      Assert.Equal("e-View", m.Text)
                                      Assert.Equal("&File", m.Menu.MenuItems(0).Text)
                                      Assert.Equal("&View", m.Menu.MenuItems(1).Text)

@@ -38,7 +38,12 @@ Public Class SlideShowTests
                              End Sub)
         ClickButton(m, "SLIDESHOW")
         Assert.Equal(New Integer() {10, 20, 30}, shown.ToArray())
-        Assert.True(show.IsDisposed)
+        Assert.False(show.Visible)
+        Assert.True(m.Enabled)
+
+        Answer(Of SlideShowSettings)(Sub(f) f.btnCancel.PerformClick())
+        ClickButton(m, "SLIDESHOW")
+        Assert.True(m.Enabled)
         m.Dispose()
     End Sub
 
@@ -61,7 +66,8 @@ Public Class SlideShowTests
         ClickButton(m, "SLIDESHOW")
         ' It starts from the current row and wraps to the first after the last.
         Assert.Equal(New Integer() {20, 30, 10}, shown.Take(3).ToArray())
-        Assert.True(show.IsDisposed)
+        Assert.False(show.Visible)
+        Assert.True(m.Enabled)
         m.Dispose()
     End Sub
 

@@ -67,9 +67,8 @@ Friend Module Ui
         tmr.Start()
     End Sub
 
-    ''' <summary>Shows a main window whose splash has already closed.</summary>
+    ''' <summary>Shows a main window once its splash has closed by itself.</summary>
     Function ShowMain() As Main
-        Answer(Of frmSplash)(Sub(s) s.Dispose())
         Dim m As New Main
         m.WindowState = FormWindowState.Normal
         m.Show()
