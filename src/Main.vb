@@ -65,8 +65,9 @@ Public Class Main
         Dim frm As New SlideShowSettings
 
 
-        ' -1 means no current row, so there is nothing to show.
-        If Me.grdFiles.CurrentRowIndex = -1 Then
+        ' -1 means no current row, and an empty table (where Mono's grid keeps row 0) no rows,
+        ' so there is nothing to show.
+        If Me.grdFiles.CurrentRowIndex = -1 OrElse CType(Me.grdFiles.DataSource, DataTable).Rows.Count = 0 Then
             Exit Sub
         End If
 
@@ -365,8 +366,9 @@ Public Class Main
     End Sub
     Public Sub PrintImage()
 
-        ' No current row means nothing is printed.
-        If Me.grdFiles.CurrentRowIndex < 0 Then
+        ' No current row, or an empty table (where Mono's grid keeps row 0), means nothing is
+        ' printed.
+        If Me.grdFiles.CurrentRowIndex < 0 OrElse CType(Me.grdFiles.DataSource, DataTable).Rows.Count = 0 Then
             Exit Sub
         End If
 

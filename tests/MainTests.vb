@@ -143,6 +143,19 @@ Public Class MainTests
         AddFiles(m, MakeImage("a.png", 10, 10, Color.Red))
         m.MenuItem5.PerformClick()
         Assert.Equal(0, Files(m).Rows.Count)
+
+        ' With the list emptied, Print and Slide Show open nothing.
+        Dim opened As New List(Of String)
+        Dim record As Action(Of Form) = Sub(f)
+                                            opened.Add(f.Name)
+                                            f.Close()
+                                        End Sub
+        Dim answers() As Timer = {Answer(Of frmPrinterSettings)(record), Answer(Of SlideShowSettings)(record)}
+        ClickButton(m, "PRINT")
+        ClickButton(m, "SLIDESHOW")
+        Pump(300)
+        Array.ForEach(answers, Sub(t) t.Dispose())
+        Assert.Empty(opened)
         m.Dispose()
     End Sub
 

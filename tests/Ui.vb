@@ -51,9 +51,10 @@ Friend Module Ui
 
     ''' <summary>
     ''' Runs the answer once a visible form of type T is open: the way to press the buttons of a
-    ''' modal dialog that blocks the test's own code.
+    ''' modal dialog that blocks the test's own code. Disposing the timer returned withdraws an
+    ''' answer that no form has taken.
     ''' </summary>
-    Sub Answer(Of T As Form)(ByVal act As Action(Of T), Optional ByVal title As String = Nothing)
+    Function Answer(Of T As Form)(ByVal act As Action(Of T), Optional ByVal title As String = Nothing) As Timer
         Dim tmr As New Timer With {.Interval = 200}
         AddHandler tmr.Tick, Sub()
                                  For Each f As Form In Application.OpenForms
@@ -65,7 +66,8 @@ Friend Module Ui
                                  Next
                              End Sub
         tmr.Start()
-    End Sub
+        Return tmr
+    End Function
 
     ''' <summary>Shows a main window once its splash has closed by itself.</summary>
     Function ShowMain() As Main
