@@ -52,7 +52,7 @@ Friend Module AdvancedImagePrinting
 
     ''' <summary>
     ''' Draws one tile per call, row by row and left to right, and keeps its position in the module
-    ''' fields between pages.
+    ''' fields between pages, back at the first tile once the last has been drawn.
     ''' </summary>
     Public Sub PagePrintFunction(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs)
         Try
@@ -159,8 +159,11 @@ Friend Module AdvancedImagePrinting
                 mlngRigaCorr += 1
                 ' verifico se abbiamo ancora righe da stampare
                 If mlngRigaCorr > mlngNrRighe Then
-                    ' Abbiamo terminato la stampa
+                    ' Abbiamo terminato la stampa; the next run of the document (the preview's
+                    ' print) starts again from the first tile.
                     e.HasMorePages = False
+                    mlngColCorr = 1
+                    mlngRigaCorr = 1
                 Else
                     ' Abbiamo ancora righe da stampare quindi ricomincio dalla prima colonna
                     mlngColCorr = 1

@@ -25,7 +25,16 @@ Public Class PrintTests
         Raise(c, "OnLostFocus", EventArgs.Empty)
     End Sub
 
-    <Fact> Public Sub ApplyPreviewsTheImageTiledRowByRowAndCancelPrintsNothing()
+    ''' <summary>The colour at the middle of each page, where its tile is centred.</summary>
+    Private Shared Function Centres(ByVal pages() As PreviewPageInfo) As Integer()
+        Return pages.Select(Function(p)
+                                Using b As New Bitmap(p.Image)
+                                    Return b.GetPixel(b.Width \ 2, b.Height \ 2).ToArgb()
+                                End Using
+                            End Function).ToArray()
+    End Function
+
+    <Fact> Public Sub ApplyPreviewsTheImageTiledRowByRowPrintsItAgainAndCancelPrintsNothing()
         Dim m As Main = ShowMain()
         AddFiles(m, Quadrants())
         Dim totals As String = Nothing
@@ -41,32 +50,36 @@ Public Class PrintTests
                                           totals = f.txtPagePerRows.Text & "x" & f.txtPagePerCols.Text & "=" & f.txtPagesTot.Text
                                           f.cmdApply.PerformClick()
                                       End Sub)
-        Dim pages As New List(Of Integer)
+        Dim pages, printed As Integer()
         Answer(Of PrintPreviewDialog)(Sub(d)
                                           Dim field = GetType(PrintPreviewControl).GetField("page_infos", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
                                           WaitFor(Function() field.GetValue(d.PrintPreviewControl) IsNot Nothing)
-                                          ' The colour at the middle of each page, where its tile is centred.
-                                          For Each p As PreviewPageInfo In field.GetValue(d.PrintPreviewControl)
-                                              Using b As New Bitmap(p.Image)
-                                                  pages.Add(b.GetPixel(b.Width \ 2, b.Height \ 2).ToArgb())
-                                              End Using
-                                          Next
+                                          pages = Centres(field.GetValue(d.PrintPreviewControl))
+                                          ' The preview's print button prints the same document again.
+                                          Dim again As New PreviewPrintController
+                                          d.Document.PrintController = again
+                                          d.Document.Print()
+                                          printed = Centres(again.GetPreviewPageInfo())
                                           d.Close()
                                       End Sub)
         ClickButton(m, "PRINT")
+        Assert.True(m.Enabled)
         Assert.Equal("PDF", printer)
         Assert.Equal("2x2=4", totals)
-        Assert.Equal(New Integer() {Color.Red.ToArgb(), Color.Lime.ToArgb(), Color.Blue.ToArgb(), Color.Yellow.ToArgb()}, pages.ToArray())
+        Assert.Equal(New Integer() {Color.Red.ToArgb(), Color.Lime.ToArgb(), Color.Blue.ToArgb(), Color.Yellow.ToArgb()}, pages)
+        Assert.Equal(pages, printed)
 
         Dim previewed As Boolean = False
         Answer(Of frmPrinterSettings)(Sub(f) f.btnCancel.PerformClick())
-        Answer(Of PrintPreviewDialog)(Sub(d)
-                                          previewed = True
-                                          d.Close()
-                                      End Sub)
+        Dim preview As Timer = Answer(Of PrintPreviewDialog)(Sub(d)
+                                                                 previewed = True
+                                                                 d.Close()
+                                                             End Sub)
         m.MenuItem1.PerformClick()
         Pump(500)
+        preview.Dispose()
         Assert.False(previewed)
+        Assert.True(m.Enabled)
         m.Dispose()
     End Sub
 
