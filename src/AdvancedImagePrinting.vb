@@ -29,7 +29,7 @@ Friend Module AdvancedImagePrinting
 
             cv = frm.ShowDialogPrinterSettings(img, strPath, oPD)
             ' A zero width or height leaves nothing to tile, so no preview is shown.
-            If cv.rect.Width = 0 Or cv.rect.Height = 0 Then Return
+            If cv.rect.Width = 0 Or cv.rect.Height = 0 Then oPD.Dispose() : Return
             mDestRect = cv.rect
             mAlign = cv.Alignment
             mImage = img

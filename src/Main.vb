@@ -133,9 +133,12 @@ Public Class Main
     Public Sub LoadImage(ByVal strPath As String)
 
         ' Dispose the previous image first. Image.FromFile keeps its source file locked until the
-        ' image is disposed, so replacing it without this would leave files locked.
+        ' image is disposed, so replacing it without this would leave files locked. The view lets
+        ' go of it too, so a file that can't be read leaves no disposed image to paint.
         If ePB.Image IsNot Nothing Then
             ePB.Image.Dispose()
+            ePB.Image = Nothing
+            ePB.Invalidate()
         End If
         ePB.Image = Image.FromFile(strPath)
 
@@ -202,7 +205,7 @@ Public Class Main
         dlgOpenFile.Multiselect = True
         dlgOpenFile.Title = "Open Images"
         dlgOpenFile.RestoreDirectory = True
-        dlgOpenFile.InitialDirectory = "D:/"
+        dlgOpenFile.InitialDirectory = strDir
         If Not dlgOpenFile.ShowDialog() = Windows.Forms.DialogResult.Cancel Then
             fls = dlgOpenFile.FileNames()
         Else
@@ -246,8 +249,12 @@ Public Class Main
             ' also read the path from column 4, so the column order set up here must not change.
             Dim f As String = grdFiles(0, 4)
             'FILENAME = FULLNAME
-            LoadImage(f)
-            LoadTags()
+            ' A file that can't be read stays in the list and shows no image.
+            Try
+                LoadImage(f)
+                LoadTags()
+            Catch ex As Exception
+            End Try
         End If
 
     End Sub
@@ -257,6 +264,8 @@ Public Class Main
             Dim tb As DataTable
             tb = grdFiles.DataSource
             tb.Rows.Clear()
+            ' Disposing releases the lock Image.FromFile keeps on the file.
+            If ePB.Image IsNot Nothing Then ePB.Image.Dispose()
             ePB.Image = Nothing
             ePB.Invalidate()
         Catch ex As Exception
@@ -271,16 +280,25 @@ Public Class Main
             If grdFiles.CurrentRowIndex >= 0 Then
 
                 Dim tb As DataTable = grdFiles.DataSource
-                tb.Rows.RemoveAt(grdFiles.CurrentRowIndex)
+                ' The grid shows the table's default view, which a click on a column header sorts,
+                ' so the current row is found through the view.
+                tb.Rows.Remove(tb.DefaultView(grdFiles.CurrentRowIndex).Row)
                 ' Mono's grid keeps a current row past the end when the last row goes, so it is
-                ' moved back by hand.
-                If grdFiles.CurrentRowIndex >= tb.Rows.Count Then grdFiles.CurrentRowIndex = tb.Rows.Count - 1
+                ' moved back by hand. The grid moves it, then fails to repaint the header of the
+                ' row that is gone, which must not stop the image of the new row from loading.
+                If grdFiles.CurrentRowIndex >= tb.Rows.Count Then
+                    Try
+                        grdFiles.CurrentRowIndex = tb.Rows.Count - 1
+                    Catch ex As Exception
+                    End Try
+                End If
 
-                ' After RemoveAt the grid moves its current row. Once the table is empty it is -1,
+                ' After the removal the grid moves its current row. Once the table is empty it is -1,
                 ' while Mono's grid keeps row 0, so the row count is what tells.
                 If tb.Rows.Count > 0 Then
-                    ePB.LoadImage(grdFiles.Item(grdFiles.CurrentCell.RowNumber, 4))
+                    LoadImage(grdFiles.Item(grdFiles.CurrentCell.RowNumber, 4))
                 Else
+                    If ePB.Image IsNot Nothing Then ePB.Image.Dispose()
                     ePB.Image = Nothing
                     ePB.Invalidate()
                 End If

@@ -24,9 +24,9 @@ Public Class SlideShowSettings
             ' With automatic advance off, a delay of 0 is passed to ShowSlides.
             SlideDelay = 0
         Else
-            ' The value is in seconds, as the "(sec)" label says. Integer.Parse throws on
-            ' empty, non-numeric or out-of-range text, and this handler does not catch it.
-            SlideDelay = Integer.Parse(txtAdvanceAutoTime.Text)
+            ' The value is in seconds, as the "(sec)" label says. Empty, non-numeric or
+            ' out-of-range text is refused, and the dialog stays open.
+            If Not Integer.TryParse(txtAdvanceAutoTime.Text, SlideDelay) Then Exit Sub
         End If
         Dim speed As ePictureBox.ePictureBoxEffectSpeed
         ' The four speed buttons share one group box, so at most one is checked. rbMedium

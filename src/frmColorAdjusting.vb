@@ -114,7 +114,10 @@ Public Class frmColorAdjusting
     End Sub
 
     Private Sub btnApplyTrans_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnApplyTrans.Click
-        pColorMatrix = mColorAdjusting.Translate(pColorMatrix, Double.Parse(txtTransRed.Text), Double.Parse(txtTransGreen.Text), Double.Parse(txtTransBlue.Text))
+        ' A box that holds no number applies nothing.
+        Dim r, g, b As Double
+        If Not (Double.TryParse(txtTransRed.Text, r) AndAlso Double.TryParse(txtTransGreen.Text, g) AndAlso Double.TryParse(txtTransBlue.Text, b)) Then Exit Sub
+        pColorMatrix = mColorAdjusting.Translate(pColorMatrix, r, g, b)
         Preview()
     End Sub
 
@@ -125,7 +128,9 @@ Public Class frmColorAdjusting
     End Sub
 
     Private Sub btnApplyScale_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnApplyScale.Click
-        pColorMatrix = mColorAdjusting.Scale(pColorMatrix, Double.Parse(txtScaleRed.Text), Double.Parse(txtScaleGreen.Text), Double.Parse(txtScaleBlue.Text))
+        Dim r, g, b As Double
+        If Not (Double.TryParse(txtScaleRed.Text, r) AndAlso Double.TryParse(txtScaleGreen.Text, g) AndAlso Double.TryParse(txtScaleBlue.Text, b)) Then Exit Sub
+        pColorMatrix = mColorAdjusting.Scale(pColorMatrix, r, g, b)
         Preview()
     End Sub
 

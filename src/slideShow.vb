@@ -89,7 +89,7 @@ Partial Public Class SlideShow
         Dim newW As Double
         If imgRatio / sourceRatio > 1 Then
             newW = w
-            newH = (h * imgRatio) / sourceRatio
+            newH = (h * sourceRatio) / imgRatio
         Else
             newH = h
             newW = (w * imgRatio) / sourceRatio

@@ -42,6 +42,11 @@ Public Class ColorAdjustingTests
 
         Dim stayedOpen As Boolean
         Answer(Of frmColorAdjusting)(Sub(f)
+                                         ' A box that holds no number applies nothing.
+                                         Translate(f, "", "0", "1")
+                                         f.txtScaleRed.Text = "x"
+                                         f.btnApplyScale.PerformClick()
+                                         Assert.Equal(New String() {"1.0000", "0.0000"}, New String() {f.txtM00.Text, f.txtM42.Text})
                                          Translate(f, "0", "0", "1")
                                          f.btnCancel.PerformClick()
                                          stayedOpen = f.Visible

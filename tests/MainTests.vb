@@ -63,12 +63,20 @@ Public Class MainTests
 
     <Fact> Public Sub PickingARowShowsItsImageAndTags()
         Dim m As Main = ShowMain()
-        AddFiles(m, New ExifFile().Ascii(ExifFile.Main, 271, "Canon").Save("a.jpg"), New ExifFile().Ascii(ExifFile.Main, 272, "EOS").Save("b.jpg"), MakeImage("c.png", 40, 30, Color.Green))
-        m.grdFiles.CurrentCell = New DataGridCell(2, 0)
+        Dim bad As String = TempFile("bad.jpg")
+        IO.File.WriteAllText(bad, "no image")
+        ' A file that can't be read is listed and shows no image, first or picked later.
+        AddFiles(m, bad, New ExifFile().Ascii(ExifFile.Main, 271, "Canon").Save("a.jpg"), New ExifFile().Ascii(ExifFile.Main, 272, "EOS").Save("b.jpg"), MakeImage("c.png", 40, 30, Color.Green))
+        Assert.Null(m.ePB.Image)
+        m.grdFiles.CurrentCell = New DataGridCell(3, 0)
         Assert.Equal(40, m.ePB.Image.Width)
-        m.grdFiles.CurrentCell = New DataGridCell(1, 0)
+        m.grdFiles.CurrentCell = New DataGridCell(2, 0)
         Assert.Equal("EOS", TagValue(m, "Model of image input equipment"))
         Assert.Null(TagValue(m, "Manufacturer of image input equipment"))
+        m.grdFiles.CurrentCell = New DataGridCell(0, 0)
+        Assert.Null(m.ePB.Image)
+        ClickButton(m, "FIT")
+        Assert.True(m.Enabled)
         m.Dispose()
     End Sub
 
@@ -131,7 +139,10 @@ Public Class MainTests
         Assert.Equal(Files(m).Rows(m.grdFiles.CurrentRowIndex)("Name"), IO.Path.GetFileName(m.grdFiles(m.grdFiles.CurrentRowIndex, 4)))
         Assert.Equal(m.grdFiles.CurrentRowIndex * 20 + 10, m.ePB.Image.Width)
 
+        ' With the last row gone, the row before it is shown.
+        m.grdFiles.CurrentCell = New DataGridCell(1, 0)
         m.MenuItem4.PerformClick()
+        Assert.Equal(10, m.ePB.Image.Width)
         m.MenuItem4.PerformClick()
         Assert.Equal(0, Files(m).Rows.Count)
         Assert.Null(m.ePB.Image)
@@ -156,6 +167,19 @@ Public Class MainTests
         Pump(300)
         Array.ForEach(answers, Sub(t) t.Dispose())
         Assert.Empty(opened)
+
+        m.Dispose()
+
+        ' Sorted by a click on the Name header, the row picked in the view is the one removed.
+        m = ShowMain()
+        AddFiles(m, MakeImage("c.png", 30, 10, Color.Red), MakeImage("a.png", 10, 10, Color.Red), MakeImage("b.png", 20, 10, Color.Red))
+        Assert.Equal(DataGrid.HitTestType.ColumnHeader, m.grdFiles.HitTest(60, 25).Type)
+        Raise(m.grdFiles, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 60, 25, 0))
+        Raise(m.grdFiles, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 60, 25, 0))
+        m.grdFiles.CurrentCell = New DataGridCell(1, 0)
+        Assert.Equal("b.png", m.grdFiles(1, 0))
+        ClickButton(m, "REMOVE")
+        Assert.Equal(New Object() {"c.png", "a.png"}, Files(m).Rows.Cast(Of DataRow).Select(Function(r) r("Name")).ToArray())
         m.Dispose()
     End Sub
 

@@ -41,8 +41,17 @@ Public Class SlideShowTests
         Assert.False(show.Visible)
         Assert.True(m.Enabled)
 
-        Answer(Of SlideShowSettings)(Sub(f) f.btnCancel.PerformClick())
+        ' A delay that is no number is refused: the dialog stays open.
+        Dim stayedOpen As Boolean
+        Answer(Of SlideShowSettings)(Sub(f)
+                                         f.chkAdvanceAuto.Checked = True
+                                         f.txtAdvanceAutoTime.Text = ""
+                                         f.btnOK.PerformClick()
+                                         stayedOpen = f.Visible
+                                         f.btnCancel.PerformClick()
+                                     End Sub)
         ClickButton(m, "SLIDESHOW")
+        Assert.True(stayedOpen)
         Assert.True(m.Enabled)
         m.Dispose()
     End Sub
