@@ -342,8 +342,8 @@ Private Function Decode()
             pExifTag = "Supported FlashPix version"
             pExifField = "FlashPixVersion"
             ' Types 1 and 7 both list bytes as decimal numbers separated by single spaces, so
-            ' this comparison holds for either type.
-            If (tValues.Trim.Equals("0 1 0 0")) Then pDecodedValue = "FlashPix Format Version 1.0"
+            ' the four ASCII digits "0100" read "48 49 48 48" for either type.
+            If (tValues.Trim.Equals("48 49 48 48")) Then pDecodedValue = "FlashPix Format Version 1.0"
         Case 40961
             pExifTag = "Color space information"
             pExifField = "ColorSpace"
@@ -401,7 +401,7 @@ Private Function Decode()
         Case 41729
             pExifTag = "Scene type"
             pExifField = "SceneType"
-            If (tValues.Trim.Equals("3")) Then pDecodedValue = "Directly photographed image"
+            If (tValues.Trim.Equals("1")) Then pDecodedValue = "Directly photographed image"
         Case 41730
             pExifTag = "CFA pattern"
             pExifField = "CFAPattern"
@@ -475,7 +475,7 @@ Private Function Decode()
             pExifField = "GPSDestLongitudeRef"
         Case 22
             pExifTag = "Longitude of destination"
-            pExifField = "GPSDestLongitude 22 16 O O O O"
+            pExifField = "GPSDestLongitude"
         Case 23
             pExifTag = "Reference for bearing of destination"
             pExifField = "GPSDestBearingRef"

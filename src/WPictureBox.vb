@@ -301,7 +301,8 @@ Public Class WPictureBox
     ''' <returns>the Header String Collection</returns>
     Private Function ParseHeader(ByVal strHeader As String) As Hashtable
 
-        Dim HeaderStringCol As New Hashtable
+        ' Header names are case-insensitive in HTTP, so the keys are too.
+        Dim HeaderStringCol As New Hashtable(StringComparer.OrdinalIgnoreCase)
         Dim sDivider() As String = Split(strHeader, vbCrLf)
         Dim j As Integer
         Dim sHeader() As String
@@ -319,10 +320,8 @@ Public Class WPictureBox
             sHeader = Split(sDivider(j), ":")
             ' Lines without a colon give an upper bound of 0 and are skipped.
             If sHeader.GetUpperBound(0) Then
-                ' Hashtable.Add throws on a repeated header name. Keys keep the server's
-                ' casing and the default comparer is case-sensitive, so "Content-Length" must
-                ' match exactly.
-                HeaderStringCol.Add(sHeader(0).Trim(), sHeader(1).Trim())
+                ' A repeated header name, such as a second cookie, keeps the last value.
+                HeaderStringCol(sHeader(0).Trim()) = sHeader(1).Trim()
             End If
         Next
 
@@ -366,7 +365,8 @@ Public Class WPictureBox
                 ' reports ErrNumber 1.
                 imgDownloaded = Image.FromStream( _
                     New IO.MemoryStream(response.ContentData))
-                Me.Image = imgDownloaded
+                ' A control with a window belongs to the UI thread, which then sets its image.
+                If Me.InvokeRequired Then Me.Invoke(New MethodInvoker(Sub() Me.Image = imgDownloaded)) Else Me.Image = imgDownloaded
             Else
                 EventInfo.evtType = evtTypes.evtErr
                 EventInfo.ErrDescr = "Download image: Server Error " & response.ReturnCode
@@ -402,6 +402,9 @@ Public Class WPictureBox
             EventInfo.ErrDescr = ex.Message
             EventInfo.ErrNumber = 1
             Me.InvokeEvent(EventInfo)
+        Finally
+            ' Each download opens its own connection, so it is closed once the download ends.
+            If pSocket IsNot Nothing Then pSocket.Close()
         End Try
     End Sub
 

@@ -348,8 +348,8 @@ Public Class ePictureBox
                         'VerySlow = 1
                         Case ePictureBoxEffectSpeed.Fast
                             ReDim pEffectSteps(1)
-                            pEffectSteps(0) = 0.3
-                            pEffectSteps(1) = 0.6
+                            pEffectSteps(0) = 0.6
+                            pEffectSteps(1) = 0.3
                         Case ePictureBoxEffectSpeed.Medium
                             ReDim pEffectSteps(5)
                             pEffectSteps(0) = 0.9
@@ -401,10 +401,13 @@ Public Class ePictureBox
                 ' overload below then loads, fits and raises the completion event.
                 If Not m_OriginalImage Is Nothing Then
                     m_OriginalImage.Dispose()
+                    m_OriginalImage = Nothing
                 End If
                 LoadImage(strPath)
             Else
-                ' Image.FromFile keeps the file open until the image is disposed.
+                ' Image.FromFile keeps the file open until the image is disposed, so the incoming
+                ' image of a transition still running is disposed before it is replaced.
+                If tmrTic.Enabled AndAlso m_TransImage IsNot Nothing Then m_TransImage.Dispose()
                 m_TransImage = Image.FromFile(strPath)
                 m_transscaledrectangle = New RectangleF(0, 0, m_TransImage.Size.Width - 1, m_TransImage.Size.Height - 1)
                 Dim scale As Double
@@ -577,6 +580,7 @@ Public Class ePictureBox
 
                         g.DrawImage(m_OriginalImage, drawRectOriginal, 0, 0, m_OriginalImage.Width, m_OriginalImage.Height, GraphicsUnit.Pixel, m_OriginalImageAttribute)
                         g.FillRectangle(pthBrush, drawRectOriginal)
+                        pthBrush.Dispose()
                     Else
                         gp.AddRectangle(drawRectTrans)
                         Dim pthBrush As PathGradientBrush = New PathGradientBrush(gp)
@@ -586,7 +590,9 @@ Public Class ePictureBox
 
                         g.DrawImage(m_TransImage, drawRectTrans, 0, 0, m_TransImage.Width, m_TransImage.Height, GraphicsUnit.Pixel, m_TransImageAttribute)
                         g.FillRectangle(pthBrush, drawRectTrans)
+                        pthBrush.Dispose()
                     End If
+                    gp.Dispose()
 
                 End If
 
@@ -705,7 +711,7 @@ Public Class ePictureBox
         For Each prop As PropertyItem In imagePropItems
             sbInfo.Append(cnt.ToString + " ")
             oPropertyItem = New ExifPropertyItem(prop)
-            sbInfo.Append(cnt & " " & oPropertyItem.TagName & " " & oPropertyItem.FieldValue)
+            sbInfo.Append(oPropertyItem.TagName & " " & oPropertyItem.FieldValue)
             sbInfo.Append(vbCrLf)
             cnt = cnt + 1
         Next

@@ -115,7 +115,7 @@ Public Class SlideShowTests
         box.LoadImage(file, ePictureBoxEffects.DissolveFromCenter, ePictureBoxEffectSpeed.Medium)
         Assert.Equal(New Single() {50, 80, 100, 100, 80, 50}, Steps(box))
         box.LoadImage(file, ePictureBoxEffects.CoverLeft, ePictureBoxEffectSpeed.Fast)
-        Assert.Equal(New Single() {0.3, 0.6}, Steps(box))
+        Assert.Equal(New Single() {0.6, 0.3}, Steps(box))
         f.Dispose()
     End Sub
 
@@ -142,6 +142,9 @@ Public Class SlideShowTests
                 Assert.Equal(colours(i).ToArgb(), b.GetPixel(box.Width \ 2, box.Height \ 2).ToArgb())
             End Using
         Next
+        ' A file that can't be read leaves no image, and no disposed one to paint.
+        box.LoadImage(TempFile("missing.png"), ePictureBoxEffects.None, ePictureBoxEffectSpeed.Fast)
+        Assert.Null(box.Image)
         f.Dispose()
     End Sub
 
