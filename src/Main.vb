@@ -282,16 +282,12 @@ Public Class Main
                 Dim tb As DataTable = grdFiles.DataSource
                 ' The grid shows the table's default view, which a click on a column header sorts,
                 ' so the current row is found through the view.
-                tb.Rows.Remove(tb.DefaultView(grdFiles.CurrentRowIndex).Row)
-                ' Mono's grid keeps a current row past the end when the last row goes, so it is
-                ' moved back by hand. The grid moves it, then fails to repaint the header of the
-                ' row that is gone, which must not stop the image of the new row from loading.
-                If grdFiles.CurrentRowIndex >= tb.Rows.Count Then
-                    Try
-                        grdFiles.CurrentRowIndex = tb.Rows.Count - 1
-                    Catch ex As Exception
-                    End Try
-                End If
+                Dim row As DataRow = tb.DefaultView(grdFiles.CurrentRowIndex).Row
+                ' Mono's grid keeps a current row past the end when the last row goes, and stops
+                ' taking a new one when moved back from there, so the row before becomes current
+                ' first.
+                If grdFiles.CurrentRowIndex = tb.Rows.Count - 1 AndAlso grdFiles.CurrentRowIndex > 0 Then grdFiles.CurrentRowIndex -= 1
+                tb.Rows.Remove(row)
 
                 ' After the removal the grid moves its current row. Once the table is empty it is -1,
                 ' while Mono's grid keeps row 0, so the row count is what tells.

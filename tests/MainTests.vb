@@ -139,10 +139,7 @@ Public Class MainTests
         Assert.Equal(Files(m).Rows(m.grdFiles.CurrentRowIndex)("Name"), IO.Path.GetFileName(m.grdFiles(m.grdFiles.CurrentRowIndex, 4)))
         Assert.Equal(m.grdFiles.CurrentRowIndex * 20 + 10, m.ePB.Image.Width)
 
-        ' With the last row gone, the row before it is shown.
-        m.grdFiles.CurrentCell = New DataGridCell(1, 0)
         m.MenuItem4.PerformClick()
-        Assert.Equal(10, m.ePB.Image.Width)
         m.MenuItem4.PerformClick()
         Assert.Equal(0, Files(m).Rows.Count)
         Assert.Null(m.ePB.Image)
@@ -172,14 +169,20 @@ Public Class MainTests
 
         ' Sorted by a click on the Name header, the row picked in the view is the one removed.
         m = ShowMain()
-        AddFiles(m, MakeImage("c.png", 30, 10, Color.Red), MakeImage("a.png", 10, 10, Color.Red), MakeImage("b.png", 20, 10, Color.Red))
+        AddFiles(m, MakeImage("c.png", 30, 10, Color.Red), MakeImage("a.png", 10, 10, Color.Red), MakeImage("b.png", 20, 10, Color.Red), MakeImage("d.png", 40, 10, Color.Red))
         Assert.Equal(DataGrid.HitTestType.ColumnHeader, m.grdFiles.HitTest(60, 25).Type)
         Raise(m.grdFiles, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 60, 25, 0))
         Raise(m.grdFiles, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 60, 25, 0))
         m.grdFiles.CurrentCell = New DataGridCell(1, 0)
         Assert.Equal("b.png", m.grdFiles(1, 0))
         ClickButton(m, "REMOVE")
-        Assert.Equal(New Object() {"c.png", "a.png"}, Files(m).Rows.Cast(Of DataRow).Select(Function(r) r("Name")).ToArray())
+        Assert.Equal(New Object() {"c.png", "a.png", "d.png"}, Files(m).Rows.Cast(Of DataRow).Select(Function(r) r("Name")).ToArray())
+        ' With the last row gone, the row before it is shown, and rows can still be picked.
+        m.grdFiles.CurrentCell = New DataGridCell(2, 0)
+        ClickButton(m, "REMOVE")
+        Assert.Equal(30, m.ePB.Image.Width)
+        m.grdFiles.CurrentCell = New DataGridCell(0, 0)
+        Assert.Equal(10, m.ePB.Image.Width)
         m.Dispose()
     End Sub
 
