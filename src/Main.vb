@@ -158,9 +158,6 @@ Public Class Main
         Try
 
             t = ePB.Image.PropertyItems
-            Dim x As New System.Text.ASCIIEncoding
-            Dim l As Integer = 0
-            Dim sb As New System.Text.StringBuilder
             Dim p As System.Drawing.Imaging.PropertyItem
             Dim pt As ExifPropertyItem
 
@@ -175,7 +172,6 @@ Public Class Main
                 ' DataRowCollection.Add copies the array's values into a new row, so reusing r for
                 ' every item is fine.
                 dt.Rows.Add(r)
-                l += 1
 
             Next
 

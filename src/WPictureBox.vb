@@ -93,8 +93,7 @@ Public Class WPictureBox
         Get
             ' Port is a plain Integer without a lock; the string properties lock on their
             ' current value.
-            Dim i As Integer = pPort
-            Return i
+            Return pPort
         End Get
         Set(ByVal Value As Integer)
             pPort = Value
@@ -411,11 +410,10 @@ Public Class WPictureBox
     Private Sub InvokeEvent(ByVal evt As EventInfo)
         ' pEventInfo holds only the latest event, and EventRaiser reads it straight back.
         Interlocked.Exchange(pEventInfo, evt)
-        ' The delegate is invoked directly, so DataDownloaded and Err run on the calling
+        ' EventRaiser is called directly, so DataDownloaded and Err run on the calling
         ' thread, which is the worker thread for downloads started by DownloadAsync. Handlers
         ' that touch the form must marshal to the UI thread themselves.
-        Dim inv As New MethodInvoker(AddressOf EventRaiser)
-        inv.Invoke()
+        EventRaiser()
     End Sub
 
     Private Sub EventRaiser()

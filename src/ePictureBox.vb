@@ -704,7 +704,6 @@ Public Class ePictureBox
         ' This requires a loaded image; with none, this line throws. An image without metadata
         ' gives an empty string, and each item becomes one CRLF-terminated line.
         Dim imagePropItems As PropertyItem() = m_OriginalImage.PropertyItems
-        Dim encoding As New System.Text.ASCIIEncoding()
         Dim cnt As Integer = 0
         Dim sbInfo As New System.Text.StringBuilder
         Dim oPropertyItem As ExifPropertyItem
